@@ -1,0 +1,38 @@
+#Region "Import Class"
+Imports DorsaDex.DorsaDex
+#End Region
+
+#Region "Ping Result Class"
+Public Class PingResultTab
+    Inherits DorsaDex.DorsaDex
+
+#Region "Variable Declaration"
+    Private PingTabPage As TabPage
+    Public txtPingResult As TextBox
+#End Region
+
+#Region "Function for Get Ping Result"
+    Public Sub PingResult(ByVal TabControl As TabControl)
+        PingTabPage = New TabPage("Ping Result - " & TabControl.TabPages.Count + 1)
+        Dim objPingResult As New TextBox
+        txtPingResult = objPingResult
+
+        'add ping result text box
+        PingTabPage.Controls.Add(objPingResult)
+
+        'set Text properties
+        With objPingResult
+            .Dock = DockStyle.Fill
+            .Multiline = True                  'allows more than one line of text in a TextBox
+            .ScrollBars = ScrollBars.Vertical  'adds scroll bars to TextBox
+        End With
+
+        'set ping tab page properties
+        PingTabPage.UseVisualStyleBackColor = True
+        TabControl.SelectedTab = PingTabPage
+        TabControl.Controls.Add(PingTabPage)
+    End Sub
+#End Region
+
+End Class
+#End Region
