@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 ''' method below runs, because that method is an ordinary Sub and not a constructor.
 ''' </summary>
 Public Class ConfigurationTab
-    Inherits DorsaDex.DorsaDex
+    Inherits Form
 #Region "Configuration Tab Options"
     ' Configuration Tab
     Dim ConfigurationTabPage As TabPage

@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic
 
 Public Class DatabaseRecordTab
 
-    Inherits DorsaDex.DorsaDex
+    Inherits Form
 
     Private TabControl As TabControl
     Private DatabaseRecordTabPage As TabPage
@@ -601,7 +601,7 @@ Public Class DatabaseRecordTab
 
         Dim objNetMessageBox As New NetMessageBox() 'Init
 
-        objNetMessageBox.c(Me)
+        objNetMessageBox.CreateMessageBox(Me)
 
     End Sub
 

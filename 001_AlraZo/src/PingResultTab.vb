@@ -4,7 +4,7 @@ Imports DorsaDex.DorsaDex
 
 #Region "Ping Result Class"
 Public Class PingResultTab
-    Inherits DorsaDex.DorsaDex
+    Inherits Form
 
 #Region "Variable Declaration"
     Private PingTabPage As TabPage

@@ -5,7 +5,7 @@ Imports DorsaDex
 ''' each holding a description panel and a button that opens the matching page or folder.
 ''' </summary>
 Public Class StartTab
-    Inherits DorsaDex.DorsaDex
+    Inherits Form
 
 
     Dim lblConfiguration, lblDatabase, lblScript As Label
