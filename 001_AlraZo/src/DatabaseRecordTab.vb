@@ -362,6 +362,8 @@ Public Class DatabaseRecordTab
         Dim myIcon As Icon
 
         For Each DataRow In zentemex_log_table.Rows
+            'Each row keeps a style of its own, as the template's style is shared with the rows added from it
+            DataView.RowTemplate.DefaultCellStyle = New DataGridViewCellStyle
             'For a better implementation would be to broken down the code into many function or subroutine but nonetheless I am using the select case statment for avoid the unwanted complexity of the code, because this fact the select case
             With DataRow
                 ' Column 8 of the log row is the status. Any value other than the five listed gets
@@ -402,7 +404,7 @@ Public Class DatabaseRecordTab
             If DataRow(6).ToString() = vbNullString Then
                 ' The icon is built at 23 by 23 to match RowTemplate.Height and
                 ' ColumnHeadersHeight of 23.
-                DataView.Rows.Add(New Icon(myIcon, 23, 23), _
+                DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
                 DataRow.Item(0, DataRowVersion.Current), _
                 DataRow.Item(1, DataRowVersion.Current), _
                 DataRow.Item(2, DataRowVersion.Current), _
@@ -412,7 +414,7 @@ Public Class DatabaseRecordTab
                 DataRow.Item(8, DataRowVersion.Current))
 
             Else
-                DataView.Rows.Add(New Icon(myIcon, 23, 23), _
+                DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
                 DataRow.Item(0, DataRowVersion.Current), _
                 DataRow.Item(1, DataRowVersion.Current), _
                 DataRow.Item(2, DataRowVersion.Current), _
@@ -428,7 +430,7 @@ Public Class DatabaseRecordTab
         Next
 
         'Prevent for the columns header resets their color
-        DataView.RowTemplate.DefaultCellStyle.BackColor = Color.Empty
+        DataView.RowTemplate.DefaultCellStyle = New DataGridViewCellStyle
 
         Return DataView
 
