@@ -6,7 +6,7 @@ Public Class MainWindowTests
         Dim form = MainWindow(Down)
         Assert.Equal({"Start - 1"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
         ClickMenu(form, "&File", "&Start")
-        Dim page = form.TabControl.TabPages(1)
+        Dim page = form.TabControl.SelectedTab
         Assert.Equal("Start - 2", page.Text)
         Dim panel = Find(Of GroupBox)(page, "Configuration Setting").Controls.OfType(Of Panel)().First()
         Assert.Equal(Color.LightPink, panel.BackColor)
@@ -18,6 +18,7 @@ Public Class MainWindowTests
         Dim form = MainWindow(Down)
         Dim page = form.TabControl.TabPages(0)
         Find(Of GroupBox)(page, "Configuration Setting").Controls.OfType(Of Button)().First().PerformClick()
+        form.TabControl.SelectedTab = page
         Dialogs(Sub() Find(Of GroupBox)(page, "Database Record").Controls.OfType(Of Button)().First().PerformClick())
         Assert.Equal({"Start - 1", "Configuration - 2", "Database Record - 3"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
         form.Close()
@@ -29,7 +30,7 @@ Public Class MainWindowTests
         Settings().strDriver = "MySQL ODBC 3.51 Driver"
         Dim form = MainWindow(Down)
         ClickMenu(form, "&View", "&Configuration")
-        Dim page = form.TabControl.TabPages(1)
+        Dim page = form.TabControl.SelectedTab
         Assert.Equal("Configuration - 2", page.Text)
         Assert.Equal("saved-server", Beside(page, "Server").Text)
         Assert.Equal("MySQL ODBC 3.51 Driver", Beside(page, "Driver").Text)

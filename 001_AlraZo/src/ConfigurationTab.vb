@@ -180,8 +180,8 @@ Public Class ConfigurationTab
             .UseVisualStyleBackColor = True
         End With
         ' Add Tab Page into Database Window
-        TabControl.SelectedTab = ConfigurationTabPage
         TabControl.TabPages.Add(ConfigurationTabPage)
+        TabControl.SelectedTab = ConfigurationTabPage
         ' Start query data from database
         Dim MySQLDatabase As New DBase
         ' Server - Configuration Tab

@@ -205,8 +205,8 @@ Public Class DatabaseRecordTab
 
         DatabaseRecordTabPage.UseVisualStyleBackColor = True
         DatabaseRecordTabPage.ToolTipText = "View Database Record"
-        TabControl.SelectedTab = DatabaseRecordTabPage
         TabControl.TabPages.Add(DatabaseRecordTabPage)
+        TabControl.SelectedTab = DatabaseRecordTabPage
 
     End Sub
 

@@ -29,8 +29,8 @@ Public Class PingResultTab
 
         'set ping tab page properties
         PingTabPage.UseVisualStyleBackColor = True
-        TabControl.SelectedTab = PingTabPage
         TabControl.Controls.Add(PingTabPage)
+        TabControl.SelectedTab = PingTabPage
     End Sub
 #End Region
 

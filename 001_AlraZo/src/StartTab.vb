@@ -128,8 +128,8 @@ Public Class StartTab
         End With
         Call ToolTips()
         Call CheckConfiguration() ' Must place the position in order or the panel will appear empty
-        TabControl.SelectedTab = StartTabPage
         TabControl.Controls.Add(StartTabPage)
+        TabControl.SelectedTab = StartTabPage
         StartTabPage.UseVisualStyleBackColor = True
     End Sub
     Private Sub btnConfiguration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConfiguration.Click
