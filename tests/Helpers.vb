@@ -1,6 +1,5 @@
 Imports System.Data.Odbc
 Imports System.Reflection
-Imports Xunit
 
 ''' <summary>
 ''' Drives the forms as a user does: menus by their text, controls by name or by the label
