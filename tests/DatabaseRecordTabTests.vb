@@ -17,16 +17,16 @@ Public Class DatabaseRecordTabTests
         grid = recordTab.DataView
     End Sub
 
+    Private Function Listed() As IEnumerable(Of DataGridViewRow)
+        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow)
+    End Function
+
     Private Function Shown() As List(Of String)
-        Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value & " " & r.Cells(9).Value)).ToList()
+        Return Listed().Select(Function(r) CStr(r.Cells(1).Value & " " & r.Cells(9).Value)).ToList()
     End Function
 
     Private Function Menu(text As String, ParamArray users() As String) As List(Of String)
-        grid.ClearSelection()
-        For Each r As DataGridViewRow In grid.Rows
-            r.Selected = users.Contains(r.Cells(1).Value)
-        Next
-        Return Dialogs(Sub() grid.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = text).PerformClick())
+        Return RowMenu(grid, text, 1, users)
     End Function
 
     <Fact>
@@ -38,7 +38,7 @@ Public Class DatabaseRecordTabTests
         Row("old", "pc", "01/01/2000", "Logon")
         Open()
         Assert.Equal(colours.Keys.Select(Function(s) "u" & s & " " & s), Shown())
-        For Each r In grid.Rows.Cast(Of DataGridViewRow)().Where(Function(g) Not g.IsNewRow)
+        For Each r In Listed()
             Assert.Equal(colours(r.Cells(9).Value), r.DefaultCellStyle.BackColor)
             Assert.IsType(Of Bitmap)(r.Cells(0).Value)
         Next

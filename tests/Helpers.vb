@@ -7,7 +7,8 @@ Imports System.Reflection
 ''' and the log table that the program reads.
 ''' </summary>
 Module UI
-    Public Const Good As String = "driver={MySQL ODBC 3.51 Driver};server=localhost;port=3306;uid=zentemex;pwd=zentemex;database=zentemex_database"
+    Public Const Good As String = NoDatabase & "zentemex_database"
+    Public Const NoDatabase As String = "driver={MySQL ODBC 3.51 Driver};server=localhost;port=3306;uid=zentemex;pwd=zentemex;database="
     Public Const Down As String = "driver={MySQL ODBC 3.51 Driver};server=localhost;port=1;uid=zentemex;pwd=zentemex;database=zentemex_database"
 
     ''' <summary>AlraZo's My.Settings, the same object the program reads.</summary>
@@ -34,6 +35,18 @@ Module UI
         Next
         item.PerformClick()
     End Sub
+
+    Function Titles(form As DorsaDex.DorsaDex) As IEnumerable(Of String)
+        Return form.TabControl.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text)
+    End Function
+
+    ''' <summary>Selects the grid rows whose cell in the given column holds one of the values and clicks the row menu's item.</summary>
+    Function RowMenu(grid As DataGridView, text As String, column As Integer, ParamArray values() As String) As List(Of String)
+        For Each r As DataGridViewRow In grid.Rows
+            r.Selected = values.Contains(r.Cells(column).Value)
+        Next
+        Return Dialogs(Sub() grid.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = text).PerformClick())
+    End Function
 
     Function All(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
@@ -85,7 +98,7 @@ Module UI
 
     ''' <summary>Runs SQL on the test server with the values as parameters.</summary>
     Sub Sql(command As String, ParamArray values() As String)
-        Using conn As New OdbcConnection(Good.Replace("database=zentemex_database", "database="))
+        Using conn As New OdbcConnection(NoDatabase)
             conn.Open()
             Using cmd As New OdbcCommand(command, conn)
                 For Each v In values
@@ -108,7 +121,7 @@ Public MustInherit Class LogTableTest
 
     Sub New()
         Sql("DROP DATABASE IF EXISTS zentemex_database")
-        Settings().strConnection = Good.Replace("database=zentemex_database", "database=")
+        Settings().strConnection = NoDatabase
         Dim db As New AlraZo.DBase
         db.Execute("CREATE DATABASE zentemex_database")
         db.Execute("USE zentemex_database")

@@ -4,7 +4,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub FileStartOpensAStartTabWithAPinkPanelWhenNoDatabaseAnswers()
         Dim form = MainWindow(Down)
-        Assert.Equal({"Start - 1"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        Assert.Equal({"Start - 1"}, Titles(form))
         ClickMenu(form, "&File", "&Start")
         Dim page = form.TabControl.SelectedTab
         Assert.Equal("Start - 2", page.Text)
@@ -20,7 +20,7 @@ Public Class MainWindowTests
         Find(Of GroupBox)(page, "Configuration Setting").Controls.OfType(Of Button)().First().PerformClick()
         form.TabControl.SelectedTab = page
         Dialogs(Sub() Find(Of GroupBox)(page, "Database Record").Controls.OfType(Of Button)().First().PerformClick())
-        Assert.Equal({"Start - 1", "Configuration - 2", "Database Record - 3"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        Assert.Equal({"Start - 1", "Configuration - 2", "Database Record - 3"}, Titles(form))
         form.Close()
     End Sub
 
@@ -59,10 +59,10 @@ Public Class MainWindowTests
         Dim items = form.TabControl.ContextMenuStrip.Items
         form.TabControl.SelectedIndex = 4
         items("CloseTabContextMenuStrip").PerformClick()
-        Assert.Equal({"Start - 1", "Start - 2", "Start - 3", "Start - 4"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        Assert.Equal({"Start - 1", "Start - 2", "Start - 3", "Start - 4"}, Titles(form))
         form.TabControl.SelectedIndex = 1
         items("CloseAllExceptThisToolStripMenuItem").PerformClick()
-        Assert.Equal({"Start - 2"}, form.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
+        Assert.Equal({"Start - 2"}, Titles(form))
         ClickMenu(form, "&File", "&Start")
         items("CloseAllToolStripMenuItem").PerformClick()
         Assert.Empty(form.TabControl.TabPages)

@@ -19,10 +19,7 @@ Public Class OutsideProgramTests
     End Sub
 
     Private Function Menu(text As String, ParamArray computers() As String) As List(Of String)
-        For Each r As DataGridViewRow In recordTab.DataView.Rows
-            r.Selected = computers.Contains(r.Cells(2).Value)
-        Next
-        Return Dialogs(Sub() recordTab.DataView.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = text).PerformClick())
+        Return RowMenu(recordTab.DataView, text, 2, computers)
     End Function
 
     Private Function Logged(count As Integer) As String()
