@@ -53,11 +53,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TabMenuClosesThisTabAllButThisTabAndAllTabs()
         Dim form = MainWindow(Down)
-        For i = 1 To 4
+        For i = 1 To 3
             ClickMenu(form, "&File", "&Start")
         Next
+        ClickMenu(form, "&View", "&Configuration")
+        Assert.True(Beside(form.TabControl.SelectedTab, "Server").Focus())
         Dim items = form.TabControl.ContextMenuStrip.Items
-        form.TabControl.SelectedIndex = 4
         items("CloseTabContextMenuStrip").PerformClick()
         Assert.Equal({"Start - 1", "Start - 2", "Start - 3", "Start - 4"}, Titles(form))
         form.TabControl.SelectedIndex = 1

@@ -62,8 +62,9 @@ Public Class OutsideProgramTests
 
     <Fact>
     Public Sub HowDoIOpensTheHelpFileInTheHelpViewer()
+        Dim running = Process.GetProcesses().Select(Function(p) p.Id).ToList()
         ClickMenu(form, "&Help", "&How Do I")
-        Dim viewers = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xchm")).ToList()
+        Dim viewers = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xchm") AndAlso Not running.Contains(p.Id)).ToList()
         Pump(Function() viewers().Any())
         Dim opened = viewers().Select(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")).ToList()
         viewers().ForEach(Sub(p) p.Kill())

@@ -32,6 +32,7 @@ Public Class DorsaDex
     Private Sub CloseTabContextMenuStrip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTabContextMenuStrip.Click
         ' The guard stops the handler from acting when there are no tabs.
         If Me.TabControl.SelectedTab IsNot Nothing Then
+            Me.TabControl.Focus()
             Me.TabControl.TabPages.Remove(Me.TabControl.SelectedTab)
         End If
     End Sub
