@@ -49,6 +49,14 @@ Public Class ConfigurationTabTests
         Find(Of Button)(page, "&Reset").PerformClick()
         Assert.Equal("127.0.0.1", Beside(page, "Server").Text)
         Assert.Equal("zentemex", Beside(page, "User Name").Text)
+        For Each typed In {"", "soon"}
+            minutes.Parent.Controls(minutes.Parent.Controls.IndexOf(minutes) - 1).Text = typed
+            Beside(page, "Server").Text = typed & "localhost"
+            Find(Of Button)(page, "&Save").PerformClick()
+            Settings().Reload()
+            Assert.Equal(typed & "localhost", Settings().strServer)
+            Assert.Equal(7, Settings().intRefreshMinutes)
+        Next
     End Sub
 
     <Fact>
@@ -61,9 +69,11 @@ Public Class ConfigurationTabTests
         Assert.Equal({"today Logon "}, Rows())
         Assert.NotSame(full, trash.Image)
         Row("past", "pc2", "01/01/2000", "Logoff")
+        Row("yesterday", "pc3", FormatDateTime(Now.AddDays(-1), DateFormat.ShortDate), "Logoff")
         Find(Of CheckBox)(page, "Empty all past data from database except recent data").Checked = True
         trash.PerformClick()
         Assert.Empty(Rows("user_name = 'past'"))
+        Assert.Single(Rows("user_name = 'yesterday'"))
     End Sub
 
     Public Overrides Sub Dispose()

@@ -83,9 +83,10 @@ Public Class DatabaseRecordTabTests
         Row("bob", "pc2", Today, "Lock")
         Row("cid", "pc3", Today, "Logon")
         Open()
+        grid.Sort(grid.Columns(1), ComponentModel.ListSortDirection.Descending)
         Assert.Empty(Menu("Unlock User", "bob"))
         Assert.Equal({"bob Unlock " & Today}, Rows("user_name = 'bob'"))
-        Assert.Equal({"bob Unlock", "cid Logon"}, Shown())
+        Assert.Equal({"bob Unlock", "cid Logon"}, Shown().OrderBy(Function(r) r))
         Assert.Equal("Error Message: Error Description:" & vbNewLine & vbNewLine & "Please select an user account that is lock", Assert.Single(Menu("Unlock User", "cid")))
         Assert.Equal({"cid Logon "}, Rows("user_name = 'cid'"))
     End Sub

@@ -47,6 +47,7 @@ Public Class OutsideProgramTests
 
     <Fact>
     Public Sub ShutdownSendsTheCommandToAReachableComputerAndOnlyReportsAnUnreachableOne()
+        recordTab.DataView.Sort(recordTab.DataView.Columns(2), ComponentModel.ListSortDirection.Descending)
         Dim shown = Menu("Shutdown", "localhost", SwitchedOff)
         Assert.Equal("Error Message: The computer is already unreachable on network", Assert.Single(shown))
         Assert.Equal({"SHUTDOWN /s /c Administrative Shutdown from Administrator /m \\localhost"}, Logged(1))
@@ -64,7 +65,14 @@ Public Class OutsideProgramTests
     Public Sub HowDoIOpensTheHelpFileInTheHelpViewer()
         Dim running = Process.GetProcesses().Select(Function(p) p.Id).ToList()
         ClickMenu(form, "&Help", "&How Do I")
-        Dim viewers = Function() Process.GetProcesses().Where(Function(p) p.ProcessName.EndsWith("xchm") AndAlso Not running.Contains(p.Id)).ToList()
+        Dim isNewViewer = Function(p As Process)
+                              Try
+                                  Return p.ProcessName.EndsWith("xchm") AndAlso Not running.Contains(p.Id)
+                              Catch ex As InvalidOperationException
+                                  Return False ' it ended after it was listed
+                              End Try
+                          End Function
+        Dim viewers = Function() Process.GetProcesses().Where(isNewViewer).ToList()
         Pump(Function() viewers().Any())
         Dim opened = viewers().Select(Function(p) IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")).ToList()
         viewers().ForEach(Sub(p) p.Kill())

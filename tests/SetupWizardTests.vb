@@ -50,6 +50,22 @@ Public Class SetupWizardTests
     End Sub
 
     <Fact>
+    Public Sub CreateOrDropThatFailsForAnotherReasonShowsTheServersError()
+        Dialogs(Sub() Button("btnTestConnection").PerformClick())
+        Dim tested As String = Settings().strConnection
+        Settings().strConnection = Down
+        Dim shown = Dialogs(Sub() Button("btnCreateDatabase").PerformClick())
+        Assert.Contains("Can't connect", Assert.Single(shown))
+        Assert.False(Button("btnDropDatabase").Enabled)
+        Settings().strConnection = tested
+        Sql("CREATE DATABASE zentemex_database")
+        Dialogs(Sub() Button("btnCreateDatabase").PerformClick())
+        Sql("DROP DATABASE zentemex_database")
+        shown = Dialogs(Sub() Button("btnDropDatabase").PerformClick())
+        Assert.Contains("database doesn't exist", Assert.Single(shown))
+    End Sub
+
+    <Fact>
     Public Sub LeavingDriverUserNameOrServerShowsATickWhenFilledAndACrossWhenEmpty()
         For Each field In {"Driver", "UserName", "Server"}
             Dim box = Find(Of TextBox)(wizard, "txt" & field)

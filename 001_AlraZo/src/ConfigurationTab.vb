@@ -260,7 +260,8 @@ Public Class ConfigurationTab
             ";database=" & txtDatabase.Text
             .chkDisplayStartMenuTab = chkDisplayStartMenuTab.Checked
             .chkAllowRefreshDataView = chkAllowAutomaticRefresh.Checked
-            .intRefreshMinutes = txtRefreshMinutes.Text
+            ' Text that is not a number of minutes above zero leaves the saved minutes as they were.
+            If IsNumeric(txtRefreshMinutes.Text) AndAlso CInt(txtRefreshMinutes.Text) > 0 Then .intRefreshMinutes = txtRefreshMinutes.Text
             .chkEmptyDatabase = chkEmptyDataExceptRecent.Checked
             ' Until this call the new values live only in memory for this run. Save also
             ' writes any other setting changed since the last save, such as strEmptyDatabase.
@@ -297,19 +298,24 @@ Public Class ConfigurationTab
                 ' 3 gives "15/02/" followed by the year.
                 Dim intMonth As Integer = strDate.Month.ToString - 1
                 Dim intYear As Integer = strDate.Year.ToString
+                ' A day that last month does not have becomes its last day, so 31 March gives the last of February.
+                If intMonth > 0 Then intDay = Math.Min(intDay, Date.DaysInMonth(intYear, intMonth))
+                ' The log keeps its dates as text in this machine's short date form, so both sides are read
+                ' as dates before they are compared.
+                Dim strPattern As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.Replace("dd", "d").Replace("d", "%d").Replace("MM", "M").Replace("M", "%m").Replace("yyyy", "%Y")
                 Select Case intMonth
                     ' January rolls back to December of the previous year, so day 15 of month
                     ' 1 gives "15/12/" followed by the year minus one.
                     Case 0
                         intMonth = 12
                         intYear = strDate.Year.ToString - 1
-                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date < '" & intDay & "/" & intMonth & "/" & intYear & "';"
+                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE STR_TO_DATE(login_date, '" & strPattern & "') < STR_TO_DATE('" & intDay & "/" & intMonth & "/" & intYear & "', '%d/%m/%Y');"
                     ' Only the month gets a leading zero. The day is written as it is.
                     Case 1 To 9
-                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date < '" & intDay & "/0" & intMonth & "/" & intYear & "';"
+                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE STR_TO_DATE(login_date, '" & strPattern & "') < STR_TO_DATE('" & intDay & "/0" & intMonth & "/" & intYear & "', '%d/%m/%Y');"
                     ' Covers 10 and 11 only, since 12 cannot reach this point.
                     Case Else
-                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date < '" & intDay & "/" & intMonth & "/" & intYear & "';"
+                        My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE STR_TO_DATE(login_date, '" & strPattern & "') < STR_TO_DATE('" & intDay & "/" & intMonth & "/" & intYear & "', '%d/%m/%Y');"
                 End Select
         End Select
         ' Try to execute this statement

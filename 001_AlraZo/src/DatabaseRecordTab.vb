@@ -360,6 +360,7 @@ Public Class DatabaseRecordTab
         '-----------------------------------------------------------------------
 
         Dim myIcon As Icon
+        Dim intRow As Integer
 
         For Each DataRow In zentemex_log_table.Rows
             'Each row keeps a style of its own, as the template's style is shared with the rows added from it
@@ -404,7 +405,7 @@ Public Class DatabaseRecordTab
             If DataRow(6).ToString() = vbNullString Then
                 ' The icon is built at 23 by 23 to match RowTemplate.Height and
                 ' ColumnHeadersHeight of 23.
-                DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
+                intRow = DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
                 DataRow.Item(0, DataRowVersion.Current), _
                 DataRow.Item(1, DataRowVersion.Current), _
                 DataRow.Item(2, DataRowVersion.Current), _
@@ -414,7 +415,7 @@ Public Class DatabaseRecordTab
                 DataRow.Item(8, DataRowVersion.Current))
 
             Else
-                DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
+                intRow = DataView.Rows.Add(New Icon(myIcon, 23, 23).ToBitmap(), _
                 DataRow.Item(0, DataRowVersion.Current), _
                 DataRow.Item(1, DataRowVersion.Current), _
                 DataRow.Item(2, DataRowVersion.Current), _
@@ -426,6 +427,8 @@ Public Class DatabaseRecordTab
                 DataRow.Item(8, DataRowVersion.Current))
 
             End If
+            ' The menu actions find the table row through this Tag rather than the grid position.
+            DataView.Rows(intRow).Tag = DataRow
 
         Next
 
@@ -457,10 +460,9 @@ Public Class DatabaseRecordTab
 
             For intFor = 0 To intSelectedRow - 1
 
-                ' The grid row index is used directly as the index into zentemex_log_table. This only
-                ' holds while the grid keeps one row per table row, in the same order, as
-                ' FillDataView adds them.
-                intEach = DataView.SelectedRows(intFor).Index
+                ' Each grid row carries its zentemex_log_table row in its Tag, so the match holds after
+                ' the grid is sorted by a column header.
+                intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
                 strRow = intEach.ToString
 
                 Dim strFeedbackForStatus As String = zentemex_log_table.Rows(strRow).Item(8).ToString
@@ -526,7 +528,7 @@ Public Class DatabaseRecordTab
             ' selected user is used.
             For intFor = 0 To intSelectedRow - 1
 
-                intEach = DataView.SelectedRows(intFor).Index
+                intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
                 strRow = intEach.ToString
                 strUserName = zentemex_log_table.Rows(strRow).Item(0).ToString.Replace("'", "''")
                 ' Stored in settings, this filter stays in effect for later refreshes and timer
@@ -571,7 +573,7 @@ Public Class DatabaseRecordTab
 
             For intFor = 0 To intSelectedRow - 1
 
-                intEach = DataView.SelectedRows(intFor).Index
+                intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
                 strRow = intEach.ToString
                 ' Column 1 of the log row is the computer name, which is the ping target.
                 strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString
@@ -626,7 +628,7 @@ Public Class DatabaseRecordTab
 
             For intFor = 0 To intSelectedRow - 1
 
-                intEach = DataView.SelectedRows(intFor).Index
+                intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
                 strRow = intEach.ToString
                 ' Column 1 of the log row is the computer name. One message is sent per selected
                 ' row, so a computer selected twice receives it twice.
@@ -710,7 +712,7 @@ Public Class DatabaseRecordTab
 
             For intFor = 0 To intSelectedRow - 1
 
-                intEach = DataView.SelectedRows(intFor).Index
+                intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
                 strRow = intEach.ToString
                 strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString
 

@@ -55,7 +55,7 @@ Public Class Ping
             End With
         Else
             objPingResultTab.txtPingResult.Text &= "  Ping error. " & _
-            e.Error.InnerException.Message.ToString & _
+            If(e.Error.InnerException, e.Error).Message.ToString & _
             Environment.NewLine
         End If
     End Sub

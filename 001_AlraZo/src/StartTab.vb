@@ -127,9 +127,9 @@ Public Class StartTab
             .Controls.Add(grpScript)
         End With
         Call ToolTips()
-        Call CheckConfiguration() ' Must place the position in order or the panel will appear empty
         TabControl.Controls.Add(StartTabPage)
         TabControl.SelectedTab = StartTabPage
+        Call CheckConfiguration() ' Must place the position in order or the panel will appear empty
         StartTabPage.UseVisualStyleBackColor = True
     End Sub
     Private Sub btnConfiguration_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConfiguration.Click

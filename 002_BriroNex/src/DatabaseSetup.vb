@@ -40,19 +40,23 @@ Public Class DatabaseSetup
         ' Variables
         Dim nDB As Object = New DBase
 
-        ' Every exception, whatever its cause, is reported as an existing database and unlocks
-        ' Drop Database.
+        ' Only the server's "database exists" error unlocks Drop Database. Any other error is shown
+        ' as it is and leaves Create Database enabled to try again.
         Try
             ' Create the database
             lblStatusBar.Text = "Creating ZENTEMEX Database"
             ' nDB is typed Object, so Execute is late-bound and a missing member also fails at run
             ' time, inside this Try.
             nDB.Execute("CREATE DATABASE zentemex_database")
-        Catch ex As Exception
+        Catch ex As Exception When ex.Message.Contains("database exists")
             MessageBox.Show("Database already exist.", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             lblStatusBar.Text = "Error While Creating ZENTEMEX Database"
             btnCreateDatabase.Enabled = False
             btnDropDatabase.Enabled = True
+            Exit Sub
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            lblStatusBar.Text = "Error While Creating ZENTEMEX Database"
             Exit Sub
         End Try
 
@@ -71,9 +75,15 @@ Public Class DatabaseSetup
         Dim nDB As Object = New DBase
 
         ' Delete the database
-        nDB.Execute("DROP DATABASE zentemex_database;")
+        Try
+            nDB.Execute("DROP DATABASE zentemex_database;")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            lblStatusBar.Text = "Error While Deleting ZENTEMEX Database"
+            Exit Sub
+        End Try
 
-        ' Reached only when the drop did not throw, since there is no handler here.
+        ' Reached only when the drop did not throw.
         lblStatusBar.Text = "Finish Deleting ZENTEMEX Database"
         ' After a drop, Create Database is enabled and Drop Database is disabled.
         btnCreateDatabase.Enabled = True

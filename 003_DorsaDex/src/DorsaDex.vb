@@ -54,7 +54,8 @@ Public Class DorsaDex
         ' Two passes are needed: the first removes the tabs in front of the selected one so it
         ' moves to index 0, and the second then removes every tab after it. For example, with tab
         ' 2 of 5 selected, pass one removes two tabs at index 0, and pass two removes two at index
-        ' 1, leaving one tab.
+        ' 1, leaving one tab. With no tabs there is no selected tab, and nothing is done.
+        If Me.TabControl.SelectedTab Is Nothing Then Exit Sub
         For j = 0 To 1
             If Me.TabControl.TabPages.IndexOf(Me.TabControl.SelectedTab) > 0 Then
                 ' The loop bound is read once, before any tab is removed, so the removals do not
