@@ -35,8 +35,9 @@ Public Class ConfigurationTabTests
         Fill("127.0.0.1", "3306", "zentemex", "zentemex")
         Find(Of CheckBox)(page, "Display start menu during application loading").Checked = True
         Find(Of CheckBox)(page, "Allow refresh of data from database every few minutes").Checked = True
-        Dim minutes = Find(Of Label)(page, "Refresh in minutes")
-        minutes.Parent.Controls(minutes.Parent.Controls.IndexOf(minutes) - 1).Text = "7"
+        Dim label = Find(Of Label)(page, "Refresh in minutes")
+        Dim minutes = label.Parent.Controls(label.Parent.Controls.IndexOf(label) - 1)
+        minutes.Text = "7"
         Find(Of Button)(page, "&Save").PerformClick()
         Settings().Reload()
         Assert.Equal("driver={MySQL ODBC 3.51 Driver};server=127.0.0.1;port=3306;uid=zentemex;pwd=zentemex;database=zentemex_database", Settings().strConnection)
@@ -50,7 +51,7 @@ Public Class ConfigurationTabTests
         Assert.Equal("127.0.0.1", Beside(page, "Server").Text)
         Assert.Equal("zentemex", Beside(page, "User Name").Text)
         For Each typed In {"", "soon"}
-            minutes.Parent.Controls(minutes.Parent.Controls.IndexOf(minutes) - 1).Text = typed
+            minutes.Text = typed
             Beside(page, "Server").Text = typed & "localhost"
             Find(Of Button)(page, "&Save").PerformClick()
             Settings().Reload()
