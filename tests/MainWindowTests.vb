@@ -67,6 +67,10 @@ Public Class MainWindowTests
         ClickMenu(form, "&File", "&Start")
         items("CloseAllToolStripMenuItem").PerformClick()
         Assert.Empty(form.TabControl.TabPages)
+        ClickMenu(form, "&File", "&Start")
+        Assert.True(All(form.TabControl.SelectedTab).OfType(Of Button)().First().Focus())
+        items("CloseAllToolStripMenuItem").PerformClick()
+        Assert.Empty(form.TabControl.TabPages)
         form.Close()
     End Sub
 

@@ -44,7 +44,9 @@ Public Class DorsaDex
 
     Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllToolStripMenuItem.Click
         ' Count is read once at the start and index 0 is removed each time, so every tab goes.
-        ' With no tabs the bound is -1 and the loop does not run.
+        ' With no tabs the bound is -1 and the loop does not run. The focus leaves the tabs first,
+        ' as in Close, so a control on the last tab that holds it goes with the tab.
+        Me.TabControl.Focus()
         For i = 0 To Me.TabControl.TabPages.Count - 1
             Me.TabControl.TabPages.RemoveAt(0)
         Next
