@@ -73,74 +73,69 @@ Public Class DatabaseRecordTab
 
         With chkUserName
             .Text = "User Name"
-            ' SetBounds takes whole pixels, so each quotient is rounded to the nearest integer.
-            ' For example, 100 / 4.762 gives 21, 400 / 21.053 gives 19, 100 / 1.262 gives 79 and
-            ' 340 / 20 gives 17.
-            .SetBounds((100 / 4.762), (400 / 21.053), (100 / 1.262), (340 / 20))
+            .SetBounds(21, 19, 79, 17)
         End With
 
         With chkComputerName
             .Text = "Computer Name"
-            .SetBounds(141, (400 / 21.053), (200 / 1.961), (340 / 20))
+            .SetBounds(141, 19, 102, 17)
         End With
 
         With chkIPAddress
             .Text = "IP Address"
-            .SetBounds((550 / 2.12), (400 / 21.053), (140 / 1.818), (340 / 20))
+            .SetBounds(259, 19, 77, 17)
         End With
 
         With chkMACAddress
             .Text = "MAC Address"
-            .SetBounds((800 / 2.11), (400 / 21.053), (200 / 2.219), (340 / 20))
+            .SetBounds(379, 19, 90, 17)
         End With
 
         With chkLoginDate
             .Text = "Login Date"
-            .SetBounds(501, (400 / 21.053), (195 / 2.5), (340 / 20))
+            .SetBounds(501, 19, 78, 17)
         End With
 
         With chkLogoffDate
             .Text = "Logoff Date"
-            .SetBounds(621, (400 / 21.053), (205 / 2.5), (340 / 20))
+            .SetBounds(621, 19, 82, 17)
         End With
 
         With chkStatus
             .Text = "Status"
-            .SetBounds(741, (400 / 21.053), (205 / 2.5), (340 / 20))
+            .SetBounds(741, 19, 82, 17)
         End With
 
         With txtUserName
             .Enabled = False
-            ' 800 / 19.048 rounds to 42 and 385 / 19.25 is 20, so the inputs sit in a
-            ' 20-pixel-high row below the check boxes.
-            .SetBounds((100 / 4.762), (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(21, 42, 100, 20)
         End With
 
         With txtComputerName
             .Enabled = False
-            .SetBounds(141, (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(141, 42, 100, 20)
         End With
 
         With txtIPAddress
             .Enabled = False
-            .SetBounds((550 / 2.11), (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(261, 42, 100, 20)
         End With
 
         With txtMACAddress
             .Enabled = False
-            .SetBounds(381, (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(381, 42, 100, 20)
         End With
 
         With cboLoginDate
             .Enabled = False
             .Format = DateTimePickerFormat.Short
-            .SetBounds(501, (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(501, 42, 100, 20)
         End With
 
         With cboLogoffDate
             .Enabled = False
             .Format = DateTimePickerFormat.Short
-            .SetBounds(621, (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(621, 42, 100, 20)
         End With
 
         With cboStatus
@@ -148,14 +143,12 @@ Public Class DatabaseRecordTab
             .Items.Add("Logon")
             .Items.Add("Logoff")
             .Items.Add("Lock")
-            .SetBounds(741, (800 / 19.048), (200 / 2), (385 / 19.25))
+            .SetBounds(741, 42, 100, 20)
         End With
 
         With btnQuery
             .Image = (cmnuViewUser)
-            ' 85 / 1.84 rounds to 46 and 87 / 1.966 rounds to 44, giving a button that spans the
-            ' check box and input rows.
-            .SetBounds(908, (400 / 21.053), (85 / 1.84), (87 / 1.966))
+            .SetBounds(908, 19, 46, 44)
         End With
 
         With DatabaseRecordTabPage.Controls
@@ -287,9 +280,7 @@ Public Class DatabaseRecordTab
         ImageColumn.Width = 40
 
         With DataView
-            ' 400 / 4.938 rounds to 81, so the grid starts just below the filter row and is 550
-            ' pixels high.
-            .SetBounds(0, 400 / 4.938, 1010, 1100 / 2)
+            .SetBounds(0, 81, 1010, 550)
             .ScrollBars = ScrollBars.Vertical
             .BorderStyle = BorderStyle.None
             .BackgroundColor = Color.White
