@@ -289,15 +289,15 @@ Public Class ConfigurationTab
             Case Not True
                 ' The trip through FormatDateTime drops the time of day, so the literal
                 ' carries today's date only.
-                Dim strDate As Date = FormatDateTime(Now, DateFormat.ShortDate)
-                My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date <> '" & strDate & "';"
+                Dim dtmToday As Date = FormatDateTime(Now, DateFormat.ShortDate)
+                My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date <> '" & dtmToday & "';"
             Case True
-                Dim strDate As Date = FormatDateTime(Now, DateFormat.ShortDate)
-                Dim intDay As Integer = strDate.Day.ToString
+                Dim dtmToday As Date = FormatDateTime(Now, DateFormat.ShortDate)
+                Dim intDay As Integer = dtmToday.Day.ToString
                 ' Holds 0 to 11, because Month runs from 1 to 12. For example, day 15 of month
                 ' 3 gives "15/02/" followed by the year.
-                Dim intMonth As Integer = strDate.Month.ToString - 1
-                Dim intYear As Integer = strDate.Year.ToString
+                Dim intMonth As Integer = dtmToday.Month.ToString - 1
+                Dim intYear As Integer = dtmToday.Year.ToString
                 ' A day that last month does not have becomes its last day, so 31 March gives the last of February.
                 If intMonth > 0 Then intDay = Math.Min(intDay, Date.DaysInMonth(intYear, intMonth))
                 ' The log keeps its dates as text in this machine's short date form, so both sides are read
@@ -308,7 +308,7 @@ Public Class ConfigurationTab
                     ' 1 gives "15/12/" followed by the year minus one.
                     Case 0
                         intMonth = 12
-                        intYear = strDate.Year.ToString - 1
+                        intYear = dtmToday.Year.ToString - 1
                         My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE STR_TO_DATE(login_date, '" & strPattern & "') < STR_TO_DATE('" & intDay & "/" & intMonth & "/" & intYear & "', '%d/%m/%Y');"
                     ' Only the month gets a leading zero. The day is written as it is.
                     Case 1 To 9

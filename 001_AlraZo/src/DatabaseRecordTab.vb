@@ -48,25 +48,25 @@ Public Class DatabaseRecordTab
         DatabaseRecordContextMenu = New ContextMenuStrip()
         Me.TabControl = TabControl
 
-        Dim cmnuViewUser As Image = My.Resources.ProbeIcon.ToBitmap()
-        Dim cmnuPingUser As Image = My.Resources.PingIcon.ToBitmap()
-        Dim cmnuMessageUser As Image = My.Resources.MessageIcon.ToBitmap()
-        Dim cmnuRefreshDatabase As Image = My.Resources.RefreshIcon.ToBitmap()
-        Dim cmnuUnlockUserAccount As Image = My.Resources.UnlockIcon.ToBitmap()
-        Dim cmnuShutdown As Image = My.Resources.ShutdownButtonIcon.ToBitmap()
+        Dim ViewUserPicture As Image = My.Resources.ProbeIcon.ToBitmap()
+        Dim PingUserPicture As Image = My.Resources.PingIcon.ToBitmap()
+        Dim MessageUserPicture As Image = My.Resources.MessageIcon.ToBitmap()
+        Dim RefreshDatabasePicture As Image = My.Resources.RefreshIcon.ToBitmap()
+        Dim UnlockUserAccountPicture As Image = My.Resources.UnlockIcon.ToBitmap()
+        Dim ShutdownPicture As Image = My.Resources.ShutdownButtonIcon.ToBitmap()
 
         With DatabaseRecordContextMenu
             ' The menu items are connected to their Click handlers through these AddressOf
             ' arguments.
-            .Items.Add("View User", cmnuViewUser, AddressOf Me.cmnuViewUserMenuItem_Click)
-            .Items.Add("Ping User", cmnuPingUser, AddressOf Me.cmnuPingUserMenuItem_Click)
-            .Items.Add("Message User", cmnuMessageUser, AddressOf Me.cmnuMessageUserMenuItem_Click)
+            .Items.Add("View User", ViewUserPicture, AddressOf Me.cmnuViewUserMenuItem_Click)
+            .Items.Add("Ping User", PingUserPicture, AddressOf Me.cmnuPingUserMenuItem_Click)
+            .Items.Add("Message User", MessageUserPicture, AddressOf Me.cmnuMessageUserMenuItem_Click)
             .Items.Add("-")
-            .Items.Add("Refresh", cmnuRefreshDatabase, AddressOf Me.cmnuRefreshDatabaseMenuItem_Click)
+            .Items.Add("Refresh", RefreshDatabasePicture, AddressOf Me.cmnuRefreshDatabaseMenuItem_Click)
             .Items.Add("-")
-            .Items.Add("Unlock User", cmnuUnlockUserAccount, AddressOf Me.cmnuUnlockUserAccountMenuItem_Click)
+            .Items.Add("Unlock User", UnlockUserAccountPicture, AddressOf Me.cmnuUnlockUserAccountMenuItem_Click)
             .Items.Add("-")
-            .Items.Add("Shutdown", cmnuShutdown, AddressOf Me.cmnuShutdownMenuItem_Click)
+            .Items.Add("Shutdown", ShutdownPicture, AddressOf Me.cmnuShutdownMenuItem_Click)
         End With
 
         ToolTip()
@@ -147,7 +147,7 @@ Public Class DatabaseRecordTab
         End With
 
         With btnQuery
-            .Image = (cmnuViewUser)
+            .Image = ViewUserPicture
             .SetBounds(908, 19, 46, 44)
         End With
 
@@ -188,11 +188,11 @@ Public Class DatabaseRecordTab
         End Try
 
         'Check whether automatic refresh is allow or disallow
-        Dim blnConfig As New ConfigurationTab
+        Dim objConfiguration As New ConfigurationTab
 
         ' The refresh timer is created only when automatic refresh is allowed in the
         ' configuration.
-        If blnConfig.CheckAllowAutomaticRefresh = True Then
+        If objConfiguration.CheckAllowAutomaticRefresh = True Then
             AutomaticRefresh()
         End If
 
@@ -548,7 +548,7 @@ Public Class DatabaseRecordTab
         ' Description   : It is to ping (try to connect or to see if the user have connected to the network or server) with either one or many user or users.
         '-----------------------------------------------------------------------
 
-        Dim objPingUserAccount As New Integer
+        Dim intPing As Integer
         Dim intSelectedRow As Integer = DataView.Rows.GetRowCount(DataGridViewElementStates.Selected)
         Dim objPingResultTab As New PingResultTab()
         ' The results tab opens before the selection is checked, so it appears even with no rows
@@ -572,7 +572,7 @@ Public Class DatabaseRecordTab
                 objPingResultTab.txtPingResult.Text &= "Pinging " & strComputerName & " . . ." & Environment.NewLine
 
                 ' Each selected computer is pinged five times, for loop values 0 to 4.
-                For objPingUserAccount = 0 To 4 'The process of pinging is perform 5 times, using For...Next Loop
+                For intPing = 0 To 4 'The process of pinging is perform 5 times, using For...Next Loop
 
                     Dim objPing As New Ping()
                     objPing.SendPing(strComputerName, objPingResultTab)
@@ -1148,10 +1148,9 @@ Public Class DatabaseRecordTab
 
     Private Sub cboStatus_Validate(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStatus.Validated
 
-        ' This holds the status text, not a number.
-        Dim intNothing As String = cboStatus.Text
+        Dim strStatus As String = cboStatus.Text
 
-        Select Case intNothing
+        Select Case strStatus
 
             ' In Visual Basic an empty string compares equal to Nothing, so clearing the text also
             ' lands here and empties slot 6.

@@ -11,13 +11,13 @@ Public Class DatabaseSetup
 
         ' Variables
         Dim nDB As New DBase
-        Dim lblStatus2 As TextBox
-        Dim lblStatus1 As TextBox = New TextBox
+        Dim txtDatabase As TextBox
+        Dim txtPort As TextBox = New TextBox
 
-        lblStatus2 = New TextBox
+        txtDatabase = New TextBox
 
         ' Call the database to test the connection and access
-        nDB.TestConnection(txtUserName, txtPassword, txtServer, txtDriver, lblStatus1, lblStatus2)
+        nDB.TestConnection(txtUserName, txtPassword, txtServer, txtDriver, txtPort, txtDatabase)
 
         ' A failed test re-enables testing and keeps creation locked, so creation always follows a
         ' successful test.

@@ -17,8 +17,8 @@ Public Class DorsaDex
         tempConfigurationValue = dbtemp.CheckConfiguration()
 
         If tempConfigurationValue = False Then
-            Dim StartTab2 As New AlraZo.StartTab
-            StartTab2.StartTab(Me.TabControl)
+            Dim StartTab As New AlraZo.StartTab
+            StartTab.StartTab(Me.TabControl)
         End If
 
 
@@ -75,8 +75,8 @@ Public Class DorsaDex
     End Sub
 
     Private Sub StartToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartToolStripMenuItem1.Click
-        Dim StartTab2 As New AlraZo.StartTab
-        StartTab2.StartTab(Me.TabControl)
+        Dim StartTab As New AlraZo.StartTab
+        StartTab.StartTab(Me.TabControl)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
