@@ -29,7 +29,6 @@ Public Class ConfigurationTab
     ''' Each call adds another tab page and repoints the fields at the newest one.
     ''' </summary>
     Public Sub ConfigurationTab(ByVal TabControl As TabControl)
-        ConfigurationTabPage = New TabPage
         grpConnectionConfiguration = New GroupBox
         grpServerConfiguration = New GroupBox
         grpAccessConfiguration = New GroupBox
@@ -60,8 +59,8 @@ Public Class ConfigurationTab
         ' Runs after all controls exist, because SetToolTip binds to these exact instances.
         ToolTip()
 
-        ' Replaces the page created above. The + is evaluated before the &, so with two pages
-        ' already present the title becomes "Configuration - 3".
+        ' The + is evaluated before the &, so with two pages already present the title becomes
+        ' "Configuration - 3".
         ConfigurationTabPage = New TabPage("Configuration - " & TabControl.Controls.Count + 1)
         ' Connection Configuration
         grpConnectionConfiguration.Text = "Database Connection Configuration"
@@ -156,8 +155,7 @@ Public Class ConfigurationTab
         chkEmptyDataExceptRecent.SetBounds(36, 106, 277, 17)
         ' Full-trash image marks that older data remains. It is swapped for the empty icon
         ' only after a successful purge.
-        Dim TrashFullIcon As Image = My.Resources.TrashFullIcon.ToBitmap()
-        btnEmptyDataFromDatabase.Image = TrashFullIcon
+        btnEmptyDataFromDatabase.Image = My.Resources.TrashFullIcon.ToBitmap()
         btnEmptyDataFromDatabase.SetBounds(252, 129, 50, 50)
         With grpApplicationConfiguration
             .Controls.Add(chkDisplayStartMenuTab)
@@ -183,7 +181,6 @@ Public Class ConfigurationTab
         TabControl.TabPages.Add(ConfigurationTabPage)
         TabControl.SelectedTab = ConfigurationTabPage
         ' Start query data from database
-        Dim MySQLDatabase As New DBase
         ' Server - Configuration Tab
         txtServer.Text = My.Settings.strServer
         txtDriver.Text = My.Settings.strDriver
@@ -244,7 +241,6 @@ Public Class ConfigurationTab
         TestConn.TestConnection(txtUserName, txtPassword, txtServer, txtDriver, txtPort, txtDatabase)
     End Sub
     Private Sub btnSaveConnectionSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveConnectionSetting.Click
-        Dim ReloadDatabase As New DBase
         With My.Settings
             .strServer = txtServer.Text
             .strDriver = txtDriver.Text
@@ -273,7 +269,6 @@ Public Class ConfigurationTab
     ''' on-screen state.
     ''' </summary>
     Private Sub btnResetConnectionSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnResetConnectionSetting.Click
-        Dim ReloadDatabase As New DBase
         txtServer.Text = My.Settings.strServer
         txtDriver.Text = My.Settings.strDriver
         txtPort.Text = My.Settings.strPort
@@ -286,18 +281,18 @@ Public Class ConfigurationTab
         Dim MySQLDatabase As New DBase
         ' Automatic Empty Past Data From Database - One Time Only
         Select Case chkEmptyDataExceptRecent.Checked
-            Case Not True
+            Case False
                 ' The trip through FormatDateTime drops the time of day, so the literal
                 ' carries today's date only.
                 Dim dtmToday As Date = FormatDateTime(Now, DateFormat.ShortDate)
                 My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE login_date <> '" & dtmToday & "';"
             Case True
                 Dim dtmToday As Date = FormatDateTime(Now, DateFormat.ShortDate)
-                Dim intDay As Integer = dtmToday.Day.ToString
+                Dim intDay As Integer = dtmToday.Day
                 ' Holds 0 to 11, because Month runs from 1 to 12. For example, day 15 of month
                 ' 3 gives "15/02/" followed by the year.
-                Dim intMonth As Integer = dtmToday.Month.ToString - 1
-                Dim intYear As Integer = dtmToday.Year.ToString
+                Dim intMonth As Integer = dtmToday.Month - 1
+                Dim intYear As Integer = dtmToday.Year
                 ' A day that last month does not have becomes its last day, so 31 March gives the last of February.
                 If intMonth > 0 Then intDay = Math.Min(intDay, Date.DaysInMonth(intYear, intMonth))
                 ' The log keeps its dates as text in this machine's short date form, so both sides are read
@@ -308,7 +303,7 @@ Public Class ConfigurationTab
                     ' 1 gives "15/12/" followed by the year minus one.
                     Case 0
                         intMonth = 12
-                        intYear = dtmToday.Year.ToString - 1
+                        intYear = dtmToday.Year - 1
                         My.Settings.strEmptyDatabase = "DELETE FROM zentemex_log_table WHERE STR_TO_DATE(login_date, '" & strPattern & "') < STR_TO_DATE('" & intDay & "/" & intMonth & "/" & intYear & "', '%d/%m/%Y');"
                     ' Only the month gets a leading zero. The day is written as it is.
                     Case 1 To 9
@@ -325,8 +320,7 @@ Public Class ConfigurationTab
             MySQLDatabase.Execute(My.Settings.strEmptyDatabase)
             ' Reached only when Execute does not throw. On failure the full-trash icon stays
             ' and the message below appears.
-            Dim PastDataEmptyIcon As Image = My.Resources.TrashEmptyIcon.ToBitmap()
-            btnEmptyDataFromDatabase.Image = PastDataEmptyIcon
+            btnEmptyDataFromDatabase.Image = My.Resources.TrashEmptyIcon.ToBitmap()
         Catch ex As Exception
             ' Naming the handler in the message shows which action failed.
             MsgBox("Error Description: " & vbNewLine & "btnEmptyDataFromDatabase_Click Function" & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Error Message")

@@ -12,7 +12,7 @@ Public Class DBase
     Public Sub TestConnection(ByRef txtUserName As TextBox, ByRef txtPassword As TextBox, ByRef txtServer As TextBox, ByRef txtDriver As TextBox, ByRef txtPort As TextBox, ByRef txtDatabase As TextBox)
 
         My.Settings.strConnection = "driver={" & txtDriver.Text & "};server=" & txtServer.Text & ";port=" & txtPort.Text & ";uid=" & txtUserName.Text & ";pwd=" & txtPassword.Text & ";database=" & txtDatabase.Text & ""
-        Using testConn As Object = New System.Data.Odbc.OdbcConnection(My.Settings.strConnection)
+        Using testConn As New System.Data.Odbc.OdbcConnection(My.Settings.strConnection)
             Try
                 testConn.Open()
                 MsgBox("Connection Description: " & vbNewLine & "Database connection is successful", MsgBoxStyle.Information, "Connection Message")
@@ -65,7 +65,6 @@ Public Class DBase
     Public Function GetDataSetFromAdapter(ByVal dataSet As DataSet, ByVal connectionString As String, ByVal strQuery As String) As DataSet
         Using dataAdapterConn As New System.Data.Odbc.OdbcConnection(connectionString)
             Dim dataAdapter As OdbcDataAdapter = New OdbcDataAdapter(strQuery, dataAdapterConn)
-            Dim dataTable As DataTable = New DataTable()
 
             Try
                 dataAdapterConn.Open()
@@ -83,14 +82,13 @@ Public Class DBase
 
 #Region "Check Display Start Menu Function"
     Public Function CheckDisplayStartMenu()
-        Dim isDisplay As Boolean = My.Settings.chkDisplayStartMenuTab
-        Return isDisplay
+        Return My.Settings.chkDisplayStartMenuTab
     End Function
 #End Region
 
 #Region "Check Configuration Function"
     Public Function CheckConfiguration()
-        Using testConnection As Object = New System.Data.Odbc.OdbcConnection(My.Settings.strConnection)
+        Using testConnection As New System.Data.Odbc.OdbcConnection(My.Settings.strConnection)
             Try
                 testConnection.Open()
                 Return True
@@ -103,8 +101,7 @@ Public Class DBase
 
 #Region "Check Test Connection Function"
     Public Function CheckTestConnection()
-        Dim isTestConnection As Boolean = My.Settings.blnTestConnection
-        Return isTestConnection
+        Return My.Settings.blnTestConnection
     End Function
 #End Region
 

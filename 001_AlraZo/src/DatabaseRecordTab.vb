@@ -29,7 +29,7 @@ Public Class DatabaseRecordTab
 
         ' The tab title is numbered from the tabs already present, so the first record tab added
         ' to an empty control is "Database Record - 1".
-        DatabaseRecordTabPage = New System.Windows.Forms.TabPage("Database Record - " & CStr(TabControl.Controls.Count + 1))
+        DatabaseRecordTabPage = New System.Windows.Forms.TabPage("Database Record - " & TabControl.Controls.Count + 1)
         chkUserName = New CheckBox()
         chkComputerName = New CheckBox()
         chkIPAddress = New CheckBox()
@@ -442,7 +442,7 @@ Public Class DatabaseRecordTab
         ' position.
         Dim intSelectedRow As Integer = DataView.Rows.GetRowCount(DataGridViewElementStates.Selected)
 
-        Dim strRow, strUserName, strComputerName, strIPAddress, strMACAddress, strLoginDate, strLoginTime, strLogoutDate, strLogoutTime, strStatus As String
+        Dim strUserName, strComputerName, strIPAddress, strMACAddress, strLoginDate, strLoginTime, strLogoutDate, strLogoutTime, strStatus As String
         Dim intFor As Integer
         Dim intEach As Integer
         Dim strUpdateUserAccount As String
@@ -454,23 +454,22 @@ Public Class DatabaseRecordTab
                 ' Each grid row carries its zentemex_log_table row in its Tag, so the match holds after
                 ' the grid is sorted by a column header.
                 intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
-                strRow = intEach.ToString
 
-                Dim strFeedbackForStatus As String = zentemex_log_table.Rows(strRow).Item(8).ToString
+                Dim strFeedbackForStatus As String = zentemex_log_table.Rows(intEach).Item(8).ToString
 
                 ' Only rows whose status is "Lock" are updated. Each other selected row shows its
                 ' own error box and is skipped.
                 If strFeedbackForStatus = "Lock" Then
 
-                    strUserName = zentemex_log_table.Rows(strRow).Item(0).ToString.Replace("'", "''")
-                    strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString.Replace("'", "''")
-                    strIPAddress = zentemex_log_table.Rows(strRow).Item(2).ToString.Replace("'", "''")
-                    strMACAddress = zentemex_log_table.Rows(strRow).Item(3).ToString.Replace("'", "''")
-                    strLoginDate = zentemex_log_table.Rows(strRow).Item(4).ToString.Replace("'", "''")
-                    strLoginTime = zentemex_log_table.Rows(strRow).Item(5).ToString.Replace("'", "''")
-                    strLogoutDate = zentemex_log_table.Rows(strRow).Item(6).ToString
-                    strLogoutTime = zentemex_log_table.Rows(strRow).Item(7).ToString
-                    strStatus = zentemex_log_table.Rows(strRow).Item(8).ToString.Replace("'", "''")
+                    strUserName = zentemex_log_table.Rows(intEach).Item(0).ToString.Replace("'", "''")
+                    strComputerName = zentemex_log_table.Rows(intEach).Item(1).ToString.Replace("'", "''")
+                    strIPAddress = zentemex_log_table.Rows(intEach).Item(2).ToString.Replace("'", "''")
+                    strMACAddress = zentemex_log_table.Rows(intEach).Item(3).ToString.Replace("'", "''")
+                    strLoginDate = zentemex_log_table.Rows(intEach).Item(4).ToString.Replace("'", "''")
+                    strLoginTime = zentemex_log_table.Rows(intEach).Item(5).ToString.Replace("'", "''")
+                    strLogoutDate = zentemex_log_table.Rows(intEach).Item(6).ToString
+                    strLogoutTime = zentemex_log_table.Rows(intEach).Item(7).ToString
+                    strStatus = zentemex_log_table.Rows(intEach).Item(8).ToString.Replace("'", "''")
 
                     ' Sets the status to Unlock and stamps the logout date and time with the
                     ' current short date and short time. The row is matched on its user, computer,
@@ -490,10 +489,8 @@ Public Class DatabaseRecordTab
 
         End If
 
-        Dim sender_current As System.Object
-        sender_current = New Object()
         'Automatically refresh every time the tearing applet is use
-        cmnuRefreshDatabaseMenuItem_Click(sender_current, e)
+        cmnuRefreshDatabaseMenuItem_Click(sender, e)
 
     End Sub
 
@@ -504,14 +501,13 @@ Public Class DatabaseRecordTab
         ' Description   : It redirects to the users database record information.
         '-----------------------------------------------------------------------
 
-        Dim objViewUserAccount As New DBase
         Dim intSelectedRow As Integer = DataView.Rows.GetRowCount(DataGridViewElementStates.Selected)
 
         'If the selected row is more than zero, execute the function below
 
         If intSelectedRow > 0 Then
 
-            Dim strRow, strUserName As String
+            Dim strUserName As String
             Dim intFor As Integer
             Dim intEach As Integer
 
@@ -520,8 +516,7 @@ Public Class DatabaseRecordTab
             For intFor = 0 To intSelectedRow - 1
 
                 intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
-                strRow = intEach.ToString
-                strUserName = zentemex_log_table.Rows(strRow).Item(0).ToString.Replace("'", "''")
+                strUserName = zentemex_log_table.Rows(intEach).Item(0).ToString.Replace("'", "''")
                 ' Stored in settings, this filter stays in effect for later refreshes and timer
                 ' ticks until another query replaces it.
                 My.Settings.strCommand = "SELECT * FROM zentemex_log_table WHERE (user_name ='" & strUserName & "');"
@@ -532,10 +527,8 @@ Public Class DatabaseRecordTab
 
         FillDataSet(My.Settings.strCommand)
 
-        Dim sender_current As System.Object
-        sender_current = New Object()
         'Automatically refresh every time the tearing applet is use
-        cmnuRefreshDatabaseMenuItem_Click(sender_current, e)
+        cmnuRefreshDatabaseMenuItem_Click(sender, e)
 
     End Sub
 
@@ -557,7 +550,6 @@ Public Class DatabaseRecordTab
 
         If intSelectedRow > 0 Then
 
-            Dim strRow As String
             Dim intFor As Integer
             Dim intEach As Integer
             Dim strComputerName As String
@@ -565,9 +557,8 @@ Public Class DatabaseRecordTab
             For intFor = 0 To intSelectedRow - 1
 
                 intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
-                strRow = intEach.ToString
                 ' Column 1 of the log row is the computer name, which is the ping target.
-                strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString
+                strComputerName = zentemex_log_table.Rows(intEach).Item(1).ToString
 
                 objPingResultTab.txtPingResult.Text &= "Pinging " & strComputerName & " . . ." & Environment.NewLine
 
@@ -612,7 +603,7 @@ Public Class DatabaseRecordTab
         If intSelectedRow > 0 Then
 
 
-            Dim strRow, strComputerName As String
+            Dim strComputerName As String
 
             Dim intFor As Integer
             Dim intEach As Integer
@@ -620,10 +611,9 @@ Public Class DatabaseRecordTab
             For intFor = 0 To intSelectedRow - 1
 
                 intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
-                strRow = intEach.ToString
                 ' Column 1 of the log row is the computer name. One message is sent per selected
                 ' row, so a computer selected twice receives it twice.
-                strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString
+                strComputerName = zentemex_log_table.Rows(intEach).Item(1).ToString
 
                 Dim objMassMessageSend As New NetMessageBox()
                 objMassMessageSend.SendMessage(strMessage, strComputerName)
@@ -696,7 +686,6 @@ Public Class DatabaseRecordTab
 
         If intSelectedRow > 0 Then
 
-            Dim strRow As String
             Dim intFor As Integer
             Dim intEach As Integer
             Dim strComputerName As String
@@ -704,8 +693,7 @@ Public Class DatabaseRecordTab
             For intFor = 0 To intSelectedRow - 1
 
                 intEach = zentemex_log_table.Rows.IndexOf(DataView.SelectedRows(intFor).Tag)
-                strRow = intEach.ToString
-                strComputerName = zentemex_log_table.Rows(strRow).Item(1).ToString
+                strComputerName = zentemex_log_table.Rows(intEach).Item(1).ToString
 
                 ' The branch follows the operating system of this machine, not the target. Windows
                 ' XP gets dash-style shutdown switches and other systems get slash-style switches.
@@ -810,8 +798,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkUserName.Checked
 
             Case False
@@ -825,7 +811,7 @@ Public Class DatabaseRecordTab
                 ' the box, and the slot is filled later by the Validated handler.
                 strSQL(0) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With txtUserName
                     .Enabled = True
@@ -842,8 +828,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkComputerName.Checked
 
             Case False
@@ -855,7 +839,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(1) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With txtComputerName
                     .Enabled = True
@@ -872,8 +856,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkIPAddress.Checked
 
             Case False
@@ -885,7 +867,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(2) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With txtIPAddress
                     .Enabled = True
@@ -902,8 +884,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkMACAddress.Checked
 
             Case False
@@ -915,7 +895,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(3) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With txtMACAddress
                     .Enabled = True
@@ -933,8 +913,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkLoginDate.Checked
 
             Case False
@@ -947,7 +925,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(4) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With cboLoginDate
                     .Enabled = True
@@ -964,8 +942,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkLogoffDate.Checked
 
             Case False
@@ -977,7 +953,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(5) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With cboLogoffDate
                     .Enabled = True
@@ -994,8 +970,6 @@ Public Class DatabaseRecordTab
         ' Description   : Check box toggle event, if it is checked then the corresponding input can take a user input and vice versa.
         '-----------------------------------------------------------------------
 
-        Const blnAllow As Boolean = True
-
         Select Case chkStatus.Checked
 
             Case False
@@ -1008,7 +982,7 @@ Public Class DatabaseRecordTab
 
                 strSQL(6) = Nothing
 
-            Case blnAllow
+            Case True
 
                 With cboStatus
                     .Enabled = True

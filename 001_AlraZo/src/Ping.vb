@@ -19,10 +19,6 @@ Public Class Ping
             objPingResultTab = objPingResult
             Try
                 PingClient.SendAsync(strAddress, 128)
-                Dim pingTimer As New Timer
-                pingTimer.Interval = 2000
-                pingTimer.Start()
-                pingTimer.Stop()
             Catch ex As Exception
                 MsgBox("An error occurred while sending this ping. " & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Error Message")
             End Try
@@ -40,7 +36,7 @@ Public Class Ping
                     .Text &= "Ping cancelled." & Environment.NewLine
                 Else
                     If e.Reply.Status = IPStatus.Success Then
-                        objPingResultTab.txtPingResult.Text &= "  " & _
+                        .Text &= "  " & _
                         e.Reply.Address.ToString & " " & _
                         e.Reply.RoundtripTime.ToString( _
                             System.Globalization.NumberFormatInfo.CurrentInfo _
@@ -55,7 +51,7 @@ Public Class Ping
             End With
         Else
             objPingResultTab.txtPingResult.Text &= "  Ping error. " & _
-            If(e.Error.InnerException, e.Error).Message.ToString & _
+            If(e.Error.InnerException, e.Error).Message & _
             Environment.NewLine
         End If
     End Sub

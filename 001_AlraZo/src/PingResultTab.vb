@@ -14,14 +14,13 @@ Public Class PingResultTab
 #Region "Function for Get Ping Result"
     Public Sub PingResult(ByVal TabControl As TabControl)
         PingTabPage = New TabPage("Ping Result - " & TabControl.TabPages.Count + 1)
-        Dim objPingResult As New TextBox
-        txtPingResult = objPingResult
+        txtPingResult = New TextBox
 
         'add ping result text box
-        PingTabPage.Controls.Add(objPingResult)
+        PingTabPage.Controls.Add(txtPingResult)
 
         'set Text properties
-        With objPingResult
+        With txtPingResult
             .Dock = DockStyle.Fill
             .Multiline = True                  'allows more than one line of text in a TextBox
             .ScrollBars = ScrollBars.Vertical  'adds scroll bars to TextBox

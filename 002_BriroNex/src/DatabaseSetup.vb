@@ -11,10 +11,8 @@ Public Class DatabaseSetup
 
         ' Variables
         Dim nDB As New DBase
-        Dim txtDatabase As TextBox
-        Dim txtPort As TextBox = New TextBox
-
-        txtDatabase = New TextBox
+        Dim txtPort As New TextBox
+        Dim txtDatabase As New TextBox
 
         ' Call the database to test the connection and access
         nDB.TestConnection(txtUserName, txtPassword, txtServer, txtDriver, txtPort, txtDatabase)
@@ -38,15 +36,13 @@ Public Class DatabaseSetup
     Private Sub btnCreateDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateDatabase.Click
 
         ' Variables
-        Dim nDB As Object = New DBase
+        Dim nDB As New DBase
 
         ' Only the server's "database exists" error unlocks Drop Database. Any other error is shown
         ' as it is and leaves Create Database enabled to try again.
         Try
             ' Create the database
             lblStatusBar.Text = "Creating ZENTEMEX Database"
-            ' nDB is typed Object, so Execute is late-bound and a missing member also fails at run
-            ' time, inside this Try.
             nDB.Execute("CREATE DATABASE zentemex_database")
         Catch ex As Exception When ex.Message.Contains("database exists")
             MessageBox.Show("Database already exist.", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -72,7 +68,7 @@ Public Class DatabaseSetup
     Private Sub btnDropDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDropDatabase.Click
 
         ' Variables
-        Dim nDB As Object = New DBase
+        Dim nDB As New DBase
 
         ' Delete the database
         Try

@@ -13,10 +13,7 @@ Public Class DorsaDex
         End If
 
 
-        Dim tempConfigurationValue As Object
-        tempConfigurationValue = dbtemp.CheckConfiguration()
-
-        If tempConfigurationValue = False Then
+        If dbtemp.CheckConfiguration() = False Then
             Dim StartTab As New AlraZo.StartTab
             StartTab.StartTab(Me.TabControl)
         End If
