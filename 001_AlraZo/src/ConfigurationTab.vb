@@ -1,5 +1,3 @@
-Imports DorsaDex
-Imports DorsaDex.DorsaDex
 Imports System.Drawing
 Imports System.Windows.Forms
 

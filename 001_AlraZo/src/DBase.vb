@@ -1,5 +1,4 @@
 #Region "Imports Class"
-Imports DorsaDex.DorsaDex
 Imports System.Data.SqlClient
 Imports System.Data.Odbc
 Imports Microsoft.Win32

@@ -1,4 +1,3 @@
-Imports DorsaDex.DorsaDex
 Imports System.Net.Dns
 Imports System.Data.Odbc
 Imports System.Security.Principal

@@ -1,5 +1,4 @@
 #Region "Imports Class"
-Imports DorsaDex.DorsaDex
 Imports System.Net.Dns
 Imports System.Net.NetworkInformation
 #End Region

@@ -1,7 +1,3 @@
-#Region "Import Class"
-Imports DorsaDex.DorsaDex
-#End Region
-
 #Region "Ping Result Class"
 Public Class PingResultTab
     Inherits Form

@@ -1,5 +1,3 @@
-Imports DorsaDex
-
 ''' <summary>
 ''' Builds one "Start" tab page with three groups (configuration, database record, script folder),
 ''' each holding a description panel and a button that opens the matching page or folder.
