@@ -6,14 +6,14 @@ Public Class DorsaDex
 
         'To run the start tab to every time during the start up of the form
         'when the check display start menu fucntion return true.
-        Dim dbtemp As New AlraZo.DBase
-        If dbtemp.CheckDisplayStartMenu = True Then
+        Dim DatabaseConfig As New AlraZo.DBase
+        If DatabaseConfig.CheckDisplayStartMenu = True Then
             Dim StartTab As New AlraZo.StartTab
             StartTab.StartTab(Me.TabControl)
         End If
 
 
-        If dbtemp.CheckConfiguration() = False Then
+        If DatabaseConfig.CheckConfiguration() = False Then
             Dim StartTab As New AlraZo.StartTab
             StartTab.StartTab(Me.TabControl)
         End If
@@ -22,8 +22,8 @@ Public Class DorsaDex
     End Sub
 
     Public Sub ConfigurationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurationToolStripMenuItem1.Click
-        Dim ConfigTabPage As New AlraZo.ConfigurationTab
-        ConfigTabPage.ConfigurationTab(Me.TabControl)
+        Dim ConfigurationTab As New AlraZo.ConfigurationTab
+        ConfigurationTab.ConfigurationTab(Me.TabControl)
     End Sub
 
     Private Sub CloseTabContextMenuStrip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTabContextMenuStrip.Click
